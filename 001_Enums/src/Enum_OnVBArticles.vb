@@ -386,6 +386,19 @@ Partial Public Class Enum_OnVBArticles
 
     End Function
 
+    Public Shared Function DateAttribute(Value As OnVBArticles, AttributeName As String) As Date?
+
+        Dim text As String = StringAttribute(Value, AttributeName)
+
+        ' The text is month/day/year whatever the machine's culture; no attribute gives Nothing.
+        If String.IsNullOrEmpty(text) Then
+            Return Nothing
+        End If
+
+        Return Date.Parse(text, Globalization.CultureInfo.InvariantCulture)
+
+    End Function
+
     Public Shared Function DisplayName(Value As OnVBArticles) As String
 
         Return StringAttribute(Value, "DisplayName")

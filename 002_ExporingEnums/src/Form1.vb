@@ -12,7 +12,7 @@ Public Class Form1
 
         ' Proper Code
         ListBox1.Items.Add("Example 01: " & Enum_OnVBArticles.ItemName _
-                                                           (Enum_OnVBArticles.OnVBArticles.SuspendResumeLayout))
+                                                           (Enum_OnVBArticles.OnVBArticles.WordAsReportWriterForSilverlight4))
 
         ' Proper Code
         ListBox1.Items.Add(String.Empty)
@@ -22,39 +22,39 @@ Public Class Form1
         ' Proper Code
         ListBox1.Items.Add(String.Empty)
         ListBox1.Items.Add("Example 03: " & _
-                           Enum_OnVBArticles.AddEntry(Enum_OnVBArticles.OnVBArticles.SettingText, 1).ToString)
+                           Enum_OnVBArticles.AddEntry(Enum_OnVBArticles.OnVBArticles.WhatsNewInVisualBasic, 1).ToString)
 
         ' Proper Code
         ListBox1.Items.Add(String.Empty)
         ListBox1.Items.Add("Example 04: " & _
                            Enum_OnVBArticles.SubtractEntry _
-                           (Enum_OnVBArticles.OnVBArticles.SuspendResumeLayout, 1).ToString)
+                           (Enum_OnVBArticles.OnVBArticles.WordAsReportWriterForSilverlight4, 1).ToString)
 
         ' Proper Code
         ListBox1.Items.Add(String.Empty)
         ListBox1.Items.Add("Example 05: " & _
                            Enum_OnVBArticles.AddEntry _
-                           (Enum_OnVBArticles.OnVBArticles.ButtonEvents, 1).ToString)
+                           (Enum_OnVBArticles.OnVBArticles.ALM_BackupOnBuildPart1, 1).ToString)
         ListBox1.Items.Add("Example 05: " & _
                            Enum_OnVBArticles.AddEntry _
-                           (Enum_OnVBArticles.OnVBArticles.PropertyNullable, 1).ToString)
+                           (Enum_OnVBArticles.OnVBArticles.HowToValidateFormsWithASPNETMVC2DataAnnotations, 1).ToString)
 
         ' Proper Code
         ListBox1.Items.Add(String.Empty)
         ListBox1.Items.Add("Example 06: " & _
                            Enum_OnVBArticles.SubtractEntry _
-                           (Enum_OnVBArticles.OnVBArticles.DictionaryClass, 1).ToString)
+                           (Enum_OnVBArticles.OnVBArticles.ALM_BackupOnBuildPart2, 1).ToString)
         ListBox1.Items.Add("Example 06: " & _
                            Enum_OnVBArticles.SubtractEntry _
-                           (Enum_OnVBArticles.OnVBArticles.ControlArray, 1).ToString)
+                           (Enum_OnVBArticles.OnVBArticles.CSharpFromVBDeveloperPerspective, 1).ToString)
         ListBox1.Items.Add("Example 06: " & _
                            Enum_OnVBArticles.SubtractEntry _
-                           (Enum_OnVBArticles.OnVBArticles.TableClass, 1).ToString)
+                           (Enum_OnVBArticles.OnVBArticles.Win32APICalls, 1).ToString)
 
         ' Proper Code
         ListBox1.Items.Add(String.Empty)
         ListBox1.Items.Add("Example 07: " & Enum_OnVBArticles.IndexValue _
-                           (Enum_OnVBArticles.OnVBArticles.ToolTips).ToString)
+                           (Enum_OnVBArticles.OnVBArticles.WhenHexadecimalIsJustNotEnough).ToString)
 
         ' Proper Code
         ListBox1.Items.Add(String.Empty)
@@ -121,34 +121,34 @@ Public Class Form1
         ListBox1.Items.Add(String.Empty)
         ListBox1.Items.Add("Example 18: " & _
                            Enum_OnVBArticles.NextEntry _
-                           (Enum_OnVBArticles.OnVBArticles.ControlArray, True).ToString)
+                           (Enum_OnVBArticles.OnVBArticles.CSharpFromVBDeveloperPerspective, True).ToString)
 
         ' PROPER CODE
         ListBox1.Items.Add(String.Empty)
         ListBox1.Items.Add("Example 19: " & _
                            Enum_OnVBArticles.NextEntry _
-                           (Enum_OnVBArticles.OnVBArticles.PropertyNullable, True).ToString)
+                           (Enum_OnVBArticles.OnVBArticles.HowToValidateFormsWithASPNETMVC2DataAnnotations, True).ToString)
 
         ' PROPER CODE
         ListBox1.Items.Add(String.Empty)
         ListBox1.Items.Add("Example 20: " & _
                            Enum_OnVBArticles.NextEntry _
-                           (Enum_OnVBArticles.OnVBArticles.PropertyNullable, False).ToString)
+                           (Enum_OnVBArticles.OnVBArticles.HowToValidateFormsWithASPNETMVC2DataAnnotations, False).ToString)
 
         ' PROPER CODE
         ListBox1.Items.Add(String.Empty)
         ListBox1.Items.Add("Example 21: " & _
-                           Enum_OnVBArticles.PrevEntry(Enum_OnVBArticles.OnVBArticles.GlassBorderByEvent, True).ToString)
+                           Enum_OnVBArticles.PrevEntry(Enum_OnVBArticles.OnVBArticles.HowToGetOrientedWithANewDatabase, True).ToString)
 
         ' PROPER CODE
         ListBox1.Items.Add(String.Empty)
         ListBox1.Items.Add("Example 22: " & _
-                           Enum_OnVBArticles.PrevEntry(Enum_OnVBArticles.OnVBArticles.TableClass, True).ToString)
+                           Enum_OnVBArticles.PrevEntry(Enum_OnVBArticles.OnVBArticles.Win32APICalls, True).ToString)
 
         ' PROPER CODE
         ListBox1.Items.Add(String.Empty)
         ListBox1.Items.Add("Example 23: " & _
-                           Enum_OnVBArticles.PrevEntry(Enum_OnVBArticles.OnVBArticles.TableClass, False).ToString)
+                           Enum_OnVBArticles.PrevEntry(Enum_OnVBArticles.OnVBArticles.Win32APICalls, False).ToString)
 
         ' Proper Code
         ListBox1.Items.Add(String.Empty)
@@ -171,34 +171,34 @@ Public Class Form1
         ' PROPER CODE
         ListBox1.Items.Add(String.Empty)
         ListBox1.Items.Add("Example 25: " & _
-                           Enum_OnVBArticles.DisplayName(Enum_OnVBArticles.OnVBArticles.TableClass))
+                           Enum_OnVBArticles.DisplayName(Enum_OnVBArticles.OnVBArticles.Win32APICalls))
 
         ' PROPER CODE
         ListBox1.Items.Add(String.Empty)
         ListBox1.Items.Add("Example 26: " & _
-                           Enum_OnVBArticles.DisplayName(Enum_OnVBArticles.OnVBArticles.DictionaryClass))
+                           Enum_OnVBArticles.DisplayName(Enum_OnVBArticles.OnVBArticles.ALM_BackupOnBuildPart2))
 
         ' PROPER CODE
         ListBox1.Items.Add(String.Empty)
         ListBox1.Items.Add("Example 27: " & _
-                           Enum_OnVBArticles.DisplayName(Enum_OnVBArticles.OnVBArticles.PropertyNullable))
+                           Enum_OnVBArticles.DisplayName(Enum_OnVBArticles.OnVBArticles.HowToValidateFormsWithASPNETMVC2DataAnnotations))
 
         ' PROPER CODE
         ListBox1.Items.Add(String.Empty)
         ' ToShortDateString uses the current culture's short date pattern, so this text differs
         ' between machines with different regional settings.
         ListBox1.Items.Add("Example 28: " & _
-                           Enum_OnVBArticles.PublicationDate(Enum_OnVBArticles.OnVBArticles.TableClass).Value.ToShortDateString)
+                           Enum_OnVBArticles.PublicationDate(Enum_OnVBArticles.OnVBArticles.Win32APICalls).Value.ToShortDateString)
 
         ' PROPER CODE
         ListBox1.Items.Add(String.Empty)
         ListBox1.Items.Add("Example 29: " & _
-                           Enum_OnVBArticles.PublicationDate(Enum_OnVBArticles.OnVBArticles.DictionaryClass).Value.ToShortDateString)
+                           Enum_OnVBArticles.PublicationDate(Enum_OnVBArticles.OnVBArticles.ALM_BackupOnBuildPart2).Value.ToShortDateString)
 
         ' PROPER CODE
         ListBox1.Items.Add(String.Empty)
         ListBox1.Items.Add("Example 30: " & _
-                           Enum_OnVBArticles.PublicationDate(Enum_OnVBArticles.OnVBArticles.PropertyNullable).Value.ToShortDateString)
+                           Enum_OnVBArticles.PublicationDate(Enum_OnVBArticles.OnVBArticles.HowToValidateFormsWithASPNETMVC2DataAnnotations).Value.ToShortDateString)
 
         ' Proper Code
         ListBox1.Items.Add(String.Empty)
