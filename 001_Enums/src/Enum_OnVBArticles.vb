@@ -5,7 +5,7 @@ Partial Public Class Enum_OnVBArticles
     Public Shared Function ItemName(Value As OnVBArticles) As String
 
 
-        Return (Value.ToString)
+        Return Value.ToString
 
     End Function
 
@@ -241,9 +241,8 @@ Partial Public Class Enum_OnVBArticles
 
         Dim values As OnVBArticles() = GetValues()
         Dim maxValue As OnVBArticles = (From item In values Select item).Max
-        Dim result As OnVBArticles = DirectCast(maxValue, OnVBArticles)
 
-        Return result
+        Return maxValue
 
     End Function
 
@@ -265,9 +264,8 @@ Partial Public Class Enum_OnVBArticles
 
         Dim values As OnVBArticles() = GetValues()
         Dim minValue As OnVBArticles = (From item In values Select item).Min
-        Dim result As OnVBArticles = DirectCast(minValue, OnVBArticles)
 
-        Return result
+        Return minValue
 
     End Function
 
