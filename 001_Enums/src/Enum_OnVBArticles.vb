@@ -364,7 +364,7 @@ Partial Public Class Enum_OnVBArticles
     Public Shared Function StringAttribute(Value As OnVBArticles, AttributeName As String) As String
 
         Dim attributes() As Object
-        Dim value2 As Object
+        Dim attribute As Object
         Dim result As String = [String].Empty
         Dim fieldInfo As System.Reflection.FieldInfo
 
@@ -374,10 +374,10 @@ Partial Public Class Enum_OnVBArticles
         attributes = fieldInfo.GetCustomAttributes(True)
         ' The attribute's type short name must match exactly, including case. The first match
         ' wins, and no match gives an empty string.
-        value2 = (From item In attributes Where item.GetType().Name = AttributeName Select item).FirstOrDefault
+        attribute = (From item In attributes Where item.GetType().Name = AttributeName Select item).FirstOrDefault
 
-        If Not IsNothing(value2) Then
-            result = value2.ToString
+        If Not IsNothing(attribute) Then
+            result = attribute.ToString
         End If
 
         Return result
