@@ -68,18 +68,18 @@ Public Class Form1
 
         ' Proper Code
         ListBox1.Items.Add(String.Empty)
-        For Each Enum_Iten As Enum_OnVBArticles.OnVBArticles In Enum_OnVBArticles.GetValues
+        For Each Enum_Item As Enum_OnVBArticles.OnVBArticles In Enum_OnVBArticles.GetValues
             ' CStr on an enumeration value gives its underlying number rather than its name, so
             ' Example 09 lists numbers while Example 10 lists names.
             ListBox1.Items.Add("Example 09: " & _
-                               CStr(Enum_Iten))
+                               CStr(Enum_Item))
         Next
 
         ' Proper Code
         ListBox1.Items.Add(String.Empty)
-        For Each Enum_Iten As String In Enum_OnVBArticles.GetNames
+        For Each Enum_Item As String In Enum_OnVBArticles.GetNames
             ListBox1.Items.Add("Example 10: " & _
-                               Enum_Iten)
+                               Enum_Item)
         Next
 
         ' Proper Code
